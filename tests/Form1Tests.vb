@@ -201,7 +201,7 @@ Public Class Form1Tests
         Dim description As String = Nothing
         WhenModal(Sub()
                       ' The dialog's tree: Desktop, My Computer, then a node for each file system.
-                      Dim dialog As Form = Application.OpenForms.Cast(Of Form).Last()
+                      Dim dialog As Form = OpenForm(Of Form)()
                       description = String.Join("|", dialog.Controls.OfType(Of Label).Select(Function(label) label.Text))
                       Dim tree As TreeView = dialog.Controls.OfType(Of TreeView).First()
                       Dim computer As TreeNode = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(root) root.Text = "My Computer")
