@@ -89,10 +89,10 @@ Public Class Form1
             MyFiles = System.IO.Directory.GetFiles(MyDirectory, "*")
             fileCount = 0
             For Each FileSource In MyFiles
-                fileCount = fileCount + 1
-                ' From here on a failing step is skipped and the loop moves on; fileCount was
-                ' already raised, so the final count includes every listed file, whether or not it
-                ' was read.
+                ' A merged file left by an earlier run is not read back into itself.
+                If String.Compare(System.IO.Path.GetFileName(FileSource), MergedFileName, True) = 0 Then Continue For
+                ' From here on a failing step is skipped and the loop moves on; a file is counted
+                ' only when it was read and written without an error.
                 On Error Resume Next
                 Dim FILE_NAME As String = FileSource
                 Dim objReader As New System.IO.StreamReader(FILE_NAME)
@@ -104,6 +104,8 @@ Public Class Form1
                 objWriter.Write(Datum)
                 objWriter.Close()
                 objWriter = Nothing
+                Datum = Nothing
+                If Err.Number = 0 Then fileCount = fileCount + 1
                 Label1.Text = fileCount
 
             Next

@@ -98,12 +98,20 @@ Public Class Form1Tests
         Assert.Equal("2 files merged", form.Controls("Label1").Text)
 
         FileMenu(form, "&Start Merge").PerformClick()
-        Assert.Equal("3 files merged", form.Controls("Label1").Text)
+        Assert.Equal("2 files merged", form.Controls("Label1").Text)
         Dim second As String = File.ReadAllText(merged)
         Assert.StartsWith(first, second)
-        ' Both files and the merged file, read at some point of the run, are appended once more.
-        Assert.InRange(second.Length, 3 * first.Length, 4 * first.Length)
+        Assert.Contains(second.Substring(first.Length), {"A.LOGB.LOG", "B.LOGA.LOG"})
         Assert.True(Ctl(Of Button)(form, "btnMerge").Enabled)
+
+        ' A file that cannot be read is neither counted nor replaced by the text read before it.
+        form.Controls("txtDirectory").Text = NewFolder("a.log", "b.log", "c.log")
+        Dim files() As String = Directory.GetFiles(form.Controls("txtDirectory").Text)
+        Using locked As New FileStream(files(1), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            form.StartMerge()
+        End Using
+        Assert.Equal("2 files merged", form.Controls("Label1").Text)
+        Assert.Equal(File.ReadAllText(files(0)) & File.ReadAllText(files(2)), File.ReadAllText(Path.Combine(form.Controls("txtDirectory").Text, "merged.txt")))
 
         form.Controls("txtDirectory").Text = Path.Combine(folder, "missing")
         form.StartMerge()
