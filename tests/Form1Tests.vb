@@ -105,13 +105,14 @@ Public Class Form1Tests
         Assert.True(Ctl(Of Button)(form, "btnMerge").Enabled)
 
         ' A file that cannot be read is neither counted nor replaced by the text read before it.
-        form.Controls("txtDirectory").Text = NewFolder("a.log", "b.log", "c.log")
-        Dim files() As String = Directory.GetFiles(form.Controls("txtDirectory").Text)
+        Dim withLocked As String = NewFolder("a.log", "b.log", "c.log")
+        form.Controls("txtDirectory").Text = withLocked
+        Dim files() As String = Directory.GetFiles(withLocked)
         Using locked As New FileStream(files(1), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
             form.StartMerge()
         End Using
         Assert.Equal("2 files merged", form.Controls("Label1").Text)
-        Assert.Equal(File.ReadAllText(files(0)) & File.ReadAllText(files(2)), File.ReadAllText(Path.Combine(form.Controls("txtDirectory").Text, "merged.txt")))
+        Assert.Equal(File.ReadAllText(files(0)) & File.ReadAllText(files(2)), File.ReadAllText(Path.Combine(withLocked, "merged.txt")))
 
         form.Controls("txtDirectory").Text = Path.Combine(folder, "missing")
         form.StartMerge()
