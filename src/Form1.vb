@@ -94,8 +94,7 @@ Public Class Form1
                 ' From here on a failing step is skipped and the loop moves on; a file is counted
                 ' only when it was read and written without an error.
                 On Error Resume Next
-                Dim FILE_NAME As String = FileSource
-                Dim objReader As New System.IO.StreamReader(FILE_NAME)
+                Dim objReader As New System.IO.StreamReader(FileSource)
                 Dim Datum As String = objReader.ReadToEnd
                 objReader.Close()
                 ' Append mode: each file's text is added to the end of the merged file, and a
