@@ -200,7 +200,7 @@ Public Class Form1
 
         ' The dialog result is not checked; after Cancel the path set above stays in the box.
         myFolderBrowser.ShowDialog()
-        txtDirectory.Text = myFolderBrowser.SelectedPath.ToString
+        txtDirectory.Text = myFolderBrowser.SelectedPath
         ShowFiles()
     End Sub
 
